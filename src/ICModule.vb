@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Each lookup sorts in SQL, so the returned rows are already in display order.
 ''' </summary>
-Module ICModule
+Public Module ICModule
     Public Function GetProjects() As DataTable
         GetProjects = getdata(dsnCompType, dsnCompStr, "select * from glprojects order by projdesc")
     End Function

@@ -1,0 +1,10 @@
+insert into glprojects values ('P1', 'Road');
+insert into glprojects values ('P2', 'Bridge');
+insert into icitems values ('I1', 'Valve');
+insert into icitems values ('I2', 'Pipe');
+insert into icitemgroup values ('Tools', 'Hand tools');
+insert into icitemgroup values ('Parts', 'Spare parts');
+insert into icitemtype values ('Stock', 'Kept in stock');
+insert into icitemtype values ('Service', 'Not stocked');
+insert into icitemctrl values ('C1', 'Serial');
+insert into icitemctrl values ('C2', 'Batch');
